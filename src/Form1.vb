@@ -115,6 +115,8 @@ Public Class Form1
                     End If
 
                     For Each originalFileName In Directory.GetFiles(My.Computer.FileSystem.SpecialDirectories.Desktop, "*." & (CheckedListBox1.Items(i).ToString()))
+                        ' On Windows "*.htm" also finds "x.html"; only the ticked extension itself is moved.
+                        If Not Path.GetExtension(originalFileName).Equals("." & CheckedListBox1.Items(i).ToString(), StringComparison.OrdinalIgnoreCase) Then Continue For
                         Dim destinationFileName As String = un & "\" & (IO.Path.GetFileName(originalFileName))
 
                         ' Reset for every file, so each file's numbering starts again at 1.
@@ -126,8 +128,8 @@ Public Class Form1
 
                             ' Renaming repeats until the name is free, so with report.pdf and
                             ' report1.pdf already in the folder the next report.pdf becomes
-                            ' report2.pdf. The extension comes from the list item.
-                            destinationFileName = un & "\" & (IO.Path.GetFileNameWithoutExtension(originalFileName)) & symbol & "." & (CheckedListBox1.Items(i).ToString())
+                            ' report2.pdf. The file keeps its own extension.
+                            destinationFileName = un & "\" & (IO.Path.GetFileNameWithoutExtension(originalFileName)) & symbol & IO.Path.GetExtension(originalFileName)
 
                         End While
 
@@ -144,8 +146,8 @@ Public Class Form1
             Next
             MsgBox("de mappen zijn aangemaakt")
         Catch ex As Exception
-            ' Shows the file being handled when the error occurred.
-            MsgBox("The process failed: " & originalFileName)
+            ' Shows what failed, with the path it failed on.
+            MsgBox("The process failed: " & ex.Message)
         End Try
         ' Rescanned even after an error, so types with no files left drop out of the list.
         vindextenties()
