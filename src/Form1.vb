@@ -146,7 +146,7 @@ Public Class Form1
             Next
             MsgBox("de mappen zijn aangemaakt")
         Catch ex As Exception
-            ' Shows what failed, with the path it failed on.
+            ' Shows the error that stopped the run.
             MsgBox("The process failed: " & ex.Message)
         End Try
         ' Rescanned even after an error, so types with no files left drop out of the list.

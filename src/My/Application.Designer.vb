@@ -1,12 +1,7 @@
-Option Strict On
-Option Explicit On
-
-
 Namespace My
 
     Partial Friend Class MyApplication
 
-        <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = Global.Clean_me_desktop.Form1
         End Sub
