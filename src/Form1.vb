@@ -79,7 +79,7 @@ Public Class Form1
 
     Private Sub cmdClean_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClean.Click
 
-        Dim un As String = String.Empty
+        Dim destinationFolderPath As String = String.Empty
         Dim destinationfoldername As String = String.Empty
 
         Dim originalFileName As String = ""
@@ -101,15 +101,15 @@ Public Class Form1
                     'en alleen die wordt er dan gecheckt
 
                     destinationfoldername = "Map " & CheckedListBox1.Items(i).ToString()
-                    un = TxtDestinationFolder.Text & "\" & destinationfoldername
+                    destinationFolderPath = TxtDestinationFolder.Text & "\" & destinationfoldername
 
-                    If Directory.Exists(un) Then
+                    If Directory.Exists(destinationFolderPath) Then
                         RichTextBox1.Text &= (destinationfoldername & " Bestaat reeds" & vbNewLine)
                         ' Repaints during the loop, which otherwise keeps the form from updating
                         ' until the end.
                         RichTextBox1.Refresh()
                     Else
-                        Dim dir As System.IO.DirectoryInfo = IO.Directory.CreateDirectory(un)
+                        Dim dir As System.IO.DirectoryInfo = IO.Directory.CreateDirectory(destinationFolderPath)
                         RichTextBox1.Text &= (destinationfoldername & " Aangemaakt" & vbNewLine)
                         RichTextBox1.Refresh()
                     End If
@@ -117,7 +117,7 @@ Public Class Form1
                     For Each originalFileName In Directory.GetFiles(My.Computer.FileSystem.SpecialDirectories.Desktop, "*." & (CheckedListBox1.Items(i).ToString()))
                         ' On Windows "*.htm" also finds "x.html"; only the ticked extension itself is moved.
                         If Not Path.GetExtension(originalFileName).Equals("." & CheckedListBox1.Items(i).ToString(), StringComparison.OrdinalIgnoreCase) Then Continue For
-                        Dim destinationFileName As String = un & "\" & (IO.Path.GetFileName(originalFileName))
+                        Dim destinationFileName As String = destinationFolderPath & "\" & (IO.Path.GetFileName(originalFileName))
 
                         ' Reset for every file, so each file's numbering starts again at 1.
                         symbol = 0
@@ -129,7 +129,7 @@ Public Class Form1
                             ' Renaming repeats until the name is free, so with report.pdf and
                             ' report1.pdf already in the folder the next report.pdf becomes
                             ' report2.pdf. The file keeps its own extension.
-                            destinationFileName = un & "\" & (IO.Path.GetFileNameWithoutExtension(originalFileName)) & symbol & IO.Path.GetExtension(originalFileName)
+                            destinationFileName = destinationFolderPath & "\" & (IO.Path.GetFileNameWithoutExtension(originalFileName)) & symbol & IO.Path.GetExtension(originalFileName)
 
                         End While
 
