@@ -109,7 +109,7 @@ Public Class Form1
                         ' until the end.
                         RichTextBox1.Refresh()
                     Else
-                        Dim dir As System.IO.DirectoryInfo = IO.Directory.CreateDirectory(destinationFolderPath)
+                        IO.Directory.CreateDirectory(destinationFolderPath)
                         RichTextBox1.Text &= (destinationfoldername & " Aangemaakt" & vbNewLine)
                         RichTextBox1.Refresh()
                     End If
@@ -165,7 +165,6 @@ Public Class Form1
 
         If bladeren.ShowDialog = DialogResult.OK Then
             TxtDestinationFolder.Text = bladeren.SelectedPath
-            Dim klas As Environment.SpecialFolder = bladeren.RootFolder
 
         End If
     End Sub
